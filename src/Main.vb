@@ -3,6 +3,7 @@ Public Class Main
     Public Declare Auto Function LoadLibrary Lib "kernel32" (ByVal FileName As String) As IntPtr
     Public Declare Auto Function FreeLibrary Lib "kernel32" (ByVal Instance As IntPtr) As IntPtr
     Public Declare Auto Function LoadBitmap Lib "user32" (ByVal Instance As IntPtr, ByVal BitmapID As Integer) As IntPtr
+    Public Declare Auto Function DeleteObject Lib "gdi32" (ByVal Handle As IntPtr) As Boolean
     Dim WD As String = Environment.GetEnvironmentVariable("windir") & "\system32\"
     Dim PD As String = WD & "W7NBC\"
     Dim EF As IntPtr
@@ -51,8 +52,11 @@ Public Class Main
     Public Function GetBMP(ByVal BitmapID As Integer) As Drawing.Bitmap
         ' EF is only valid between LoadLibrary and FreeLibrary in Main_Load, so GetBMP cannot be
         ' called after that.
-        Dim BMP As Drawing.Image = Drawing.Image.FromHbitmap(LoadBitmap(EF, BitmapID))
+        Dim HBitmap As IntPtr = LoadBitmap(EF, BitmapID)
+        Dim BMP As Drawing.Image = Drawing.Image.FromHbitmap(HBitmap)
+        DeleteObject(HBitmap)
         BMP.Save(PD & "o" & BitmapID & ".bmp", Drawing.Imaging.ImageFormat.Bmp)
+        BMP.Dispose()
         Return CType(ConvertBMP(PD & "o" & BitmapID & ".bmp"), Drawing.Bitmap)
     End Function
 
@@ -89,6 +93,7 @@ Public Class Main
                 Dim Newbmp As Drawing.Image = Drawing.Image.FromFile(oBitmap.FileName)
                 ' The new image is written as n<ID>.bmp in PD, beside the extracted o<ID>.bmp.
                 Newbmp.Save(PD & "n" & lvItems.SelectedItems.Item(0).ToolTipText & ".bmp")
+                Newbmp.Dispose()
                 IL.Images(lvItems.SelectedItems.Item(0).ImageIndex) = ConvertBMP(oBitmap.FileName)
                 ' The bru template gets the selected ID as {0}. Shell waits for the hidden batch
                 ' to finish before the handler returns.

@@ -1,11 +1,12 @@
-/* Stand-in for Windows' kernel32 and user32, which can't be had here; built into libkernel32.so
-   and libuser32.so. A module is an uncompressed tar archive holding one <ID>.bmp per bitmap. */
+/* Stand-in for Windows' kernel32, user32 and gdi32, which can't be had here; built into
+   libkernel32.so, libuser32.so and libgdi32.so. A module is an uncompressed tar archive holding one <ID>.bmp per bitmap. */
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
 #include <unistd.h>
 
 int GdipCreateBitmapFromFile(const unsigned short *filename, void **bitmap);
+int GdipDisposeImage(void *image);
 
 /* The handle of a module is its file name. */
 void *LoadLibrary(const char *name)
@@ -51,4 +52,10 @@ void *LoadBitmap(const char *module, int id)
     }
     fclose(f);
     return bitmap;
+}
+
+/* Frees a bitmap from LoadBitmap. */
+int DeleteObject(void *bitmap)
+{
+    return GdipDisposeImage(bitmap) == 0;
 }
