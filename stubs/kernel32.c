@@ -1,5 +1,6 @@
 /* Stand-in for Windows' kernel32, user32 and gdi32, which can't be had here; built into
-   libkernel32.so, libuser32.so and libgdi32.so. A module is an uncompressed tar archive holding one <ID>.bmp per bitmap. */
+   libkernel32.so, libuser32.so and libgdi32.so. A module is an uncompressed tar archive holding
+   one <ID>.bmp per bitmap. */
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
