@@ -16,7 +16,7 @@ Public Class Main
         Dim rect As Rectangle
         Dim BMData(1) As System.Drawing.Imaging.BitmapData
         Dim Scan0(), Scan1() As Integer
-        Dim R, g, b As Integer
+        Dim y, x As Integer
         Dim PixelColor, newPixel As Color
         rect = New Rectangle(0, 0, OldBitmap.Width, OldBitmap.Height)
         ReDim Scan0(OldBitmap.Width * OldBitmap.Height)
@@ -28,17 +28,17 @@ Public Class Main
         BMData(1) = newBitmap.LockBits(rect, Drawing.Imaging.ImageLockMode.ReadWrite, newBitmap.PixelFormat)
         Runtime.InteropServices.Marshal.Copy(BMData(0).Scan0, Scan0, 0, OldBitmap.Width * OldBitmap.Height)
         Runtime.InteropServices.Marshal.Copy(BMData(1).Scan0, Scan1, 0, OldBitmap.Width * OldBitmap.Height)
-        For g = 0 To 0 + OldBitmap.Height - 1
-            For b = 0 To 0 + OldBitmap.Width - 1
+        For y = 0 To OldBitmap.Height - 1
+            For x = 0 To OldBitmap.Width - 1
                 ' Indexing as row * Width + column works only because the 32bpp lock gives rows of
                 ' exactly Width integers with no padding.
-                PixelColor = Color.FromArgb(Scan0((g * OldBitmap.Width) + b))
+                PixelColor = Color.FromArgb(Scan0((y * OldBitmap.Width) + x))
                 If PixelColor.A > 255 Then
                     newPixel = Color.FromArgb(255, PixelColor.R, PixelColor.G, PixelColor.B)
                 Else
                     newPixel = PixelColor
                 End If
-                Scan1((g * OldBitmap.Width) + b) = newPixel.ToArgb
+                Scan1((y * OldBitmap.Width) + x) = newPixel.ToArgb
             Next
         Next
         Runtime.InteropServices.Marshal.Copy(Scan0, 0, BMData(0).Scan0, OldBitmap.Width * OldBitmap.Height)
