@@ -15,34 +15,34 @@ Public Class Main
         Dim newBitmap As Bitmap
         Dim rect As Rectangle
         Dim BMData(1) As System.Drawing.Imaging.BitmapData
-        Dim Scan0(), Scan1() As Integer
+        Dim OldPixels(), NewPixels() As Integer
         Dim y, x As Integer
         Dim PixelColor, newPixel As Color
         rect = New Rectangle(0, 0, OldBitmap.Width, OldBitmap.Height)
-        ReDim Scan0(OldBitmap.Width * OldBitmap.Height)
-        ReDim Scan1(OldBitmap.Width * OldBitmap.Height)
+        ReDim OldPixels(OldBitmap.Width * OldBitmap.Height)
+        ReDim NewPixels(OldBitmap.Width * OldBitmap.Height)
         newBitmap = New Bitmap(OldBitmap.Width, OldBitmap.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
         ' Locking as Format32bppArgb converts any source format, so each pixel reads as one ARGB
         ' Integer.
         BMData(0) = OldBitmap.LockBits(rect, Drawing.Imaging.ImageLockMode.ReadWrite, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
         BMData(1) = newBitmap.LockBits(rect, Drawing.Imaging.ImageLockMode.ReadWrite, newBitmap.PixelFormat)
-        Runtime.InteropServices.Marshal.Copy(BMData(0).Scan0, Scan0, 0, OldBitmap.Width * OldBitmap.Height)
-        Runtime.InteropServices.Marshal.Copy(BMData(1).Scan0, Scan1, 0, OldBitmap.Width * OldBitmap.Height)
+        Runtime.InteropServices.Marshal.Copy(BMData(0).Scan0, OldPixels, 0, OldBitmap.Width * OldBitmap.Height)
+        Runtime.InteropServices.Marshal.Copy(BMData(1).Scan0, NewPixels, 0, OldBitmap.Width * OldBitmap.Height)
         For y = 0 To OldBitmap.Height - 1
             For x = 0 To OldBitmap.Width - 1
                 ' Indexing as row * Width + column works only because the 32bpp lock gives rows of
                 ' exactly Width integers with no padding.
-                PixelColor = Color.FromArgb(Scan0((y * OldBitmap.Width) + x))
+                PixelColor = Color.FromArgb(OldPixels((y * OldBitmap.Width) + x))
                 If PixelColor.A > 255 Then
                     newPixel = Color.FromArgb(255, PixelColor.R, PixelColor.G, PixelColor.B)
                 Else
                     newPixel = PixelColor
                 End If
-                Scan1((y * OldBitmap.Width) + x) = newPixel.ToArgb
+                NewPixels((y * OldBitmap.Width) + x) = newPixel.ToArgb
             Next
         Next
-        Runtime.InteropServices.Marshal.Copy(Scan0, 0, BMData(0).Scan0, OldBitmap.Width * OldBitmap.Height)
-        Runtime.InteropServices.Marshal.Copy(Scan1, 0, BMData(1).Scan0, OldBitmap.Width * OldBitmap.Height)
+        Runtime.InteropServices.Marshal.Copy(OldPixels, 0, BMData(0).Scan0, OldBitmap.Width * OldBitmap.Height)
+        Runtime.InteropServices.Marshal.Copy(NewPixels, 0, BMData(1).Scan0, OldBitmap.Width * OldBitmap.Height)
         OldBitmap.UnlockBits(BMData(0))
         newBitmap.UnlockBits(BMData(1))
         OldBitmap.Dispose()
